@@ -29,9 +29,10 @@ Public Module mdlGenerales
         Next
     End Sub
 
+    ''' <summary>Removes the error marks of every editor and combo inside (the marks themselves are controls, so the list is copied first).</summary>
     Public Sub limpiarMensajeroDeError(ByVal control As Control, ByVal errorProvider As ErrorProvider)
-        For Each hijo As Control In control.Controls
-            errorProvider.SetError(hijo, "")
+        For Each hijo As Control In control.Controls.Cast(Of Control).ToList()
+            If TypeOf hijo Is TextBoxBase OrElse TypeOf hijo Is ComboBox Then errorProvider.SetError(hijo, "")
             limpiarMensajeroDeError(hijo, errorProvider)
         Next
     End Sub

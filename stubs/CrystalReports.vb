@@ -25,7 +25,7 @@ Namespace CrystalDecisions.Windows.Forms
         Inherits UserControl
 
         Private mReporte As Object
-        Private ReadOnly mHoja As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .Dock = DockStyle.Fill, .BackColor = Color.White}
+        Private ReadOnly mHoja As New Label With {.Dock = DockStyle.Fill, .BackColor = Color.White, .Padding = New Padding(8)}
 
         Public Sub New()
             Controls.Add(mHoja)
@@ -43,7 +43,7 @@ Namespace CrystalDecisions.Windows.Forms
                 For Each parametro As DictionaryEntry In reporte.ParameterValues
                     lineas.Add(parametro.Key & ": " & CStr(parametro.Value))
                 Next
-                mHoja.Lines = lineas.ToArray()
+                mHoja.Text = String.Join(vbCrLf, lineas)
             End Set
         End Property
     End Class

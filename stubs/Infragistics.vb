@@ -111,6 +111,12 @@ Namespace Infragistics.Win.Misc
 
     Public Class UltraButton
         Inherits Button
+
+        ''' <summary>The caption is drawn unclipped, so that it shows on a button as small as the designer's 20 x 20.</summary>
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, If(Enabled, ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPadding)
+        End Sub
     End Class
 
 End Namespace
@@ -337,11 +343,17 @@ Namespace Infragistics.Win.UltraWinGrid
         Public Property [ReadOnly] As Boolean
         Public ReadOnly Property DisplayLayout As New UltraGridLayout
 
-        ''' <summary>Binds to the DataMember table, leaves no row chosen and sizes the list to the visible columns.</summary>
+        ''' <summary>
+        ''' Binds to the DataMember table with a position of its own (combos on the same table choose apart),
+        ''' leaves no row chosen and sizes the list to the visible columns.
+        ''' </summary>
         Public Sub DataBind()
             Dim tabla As Object = DataSource
             If TypeOf DataSource Is DataSet Then tabla = CType(DataSource, DataSet).Tables(DataMember)
-            If MyBase.DataSource IsNot tabla Then MyBase.DataSource = tabla
+            If MyBase.DataSource IsNot tabla Then
+                BindingContext = New BindingContext()
+                MyBase.DataSource = tabla
+            End If
             Value = Nothing
             For Each banda In DisplayLayout.BandsSerializer.FindAll(Function(b) b.Key = DataMember)
                 DropDownWidth = Math.Max(Width, banda.Columns.FindAll(Function(c) Not c.Hidden).Sum(Function(c) c.Width))

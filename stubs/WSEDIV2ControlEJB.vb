@@ -104,7 +104,7 @@ Namespace WSEDIV2ControlEJB
         Private Shared ReadOnly ESTADOS() As String = {"Ninguno", "Vacio", "Nuevo", "Iniciado", "Revision", "ValidadoParaFirmar", "Firmado", "Aprobado", "Rechazado", "Transmitido", "Terminado"}
         Private Const REVISION As Integer = 4, VALIDADO_PARA_FIRMAR As Integer = 5, APROBADO As Integer = 7, RECHAZADO As Integer = 8
 
-        Public Shared ReadOnly Property Carpeta As String = IO.Path.GetDirectoryName(GetType(WSEDIV2ControlEJBService).Assembly.Location)
+        Public Shared ReadOnly Property Carpeta As String = AppDomain.CurrentDomain.BaseDirectory
         Public Shared ReadOnly Property ArchivoDeDatos As String = IO.Path.Combine(Carpeta, "WSEDIV2ControlEJB.datos.xml")
 
         Private mDatos As DatosServicio
