@@ -19,12 +19,6 @@ Friend Module Ayudante
         Next
     End Sub
 
-    Sub CierraVentanas()
-        For Each ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-            ventana.Dispose()
-        Next
-    End Sub
-
     ''' <summary>Runs the action; each modal window it opens is answered by eleccion, or else closed, and what it said is returned.</summary>
     Function Responde(ByVal accion As Action, Optional ByVal eleccion As Action(Of Form) = Nothing) As List(Of String)
         Dim textos As New List(Of String)
@@ -90,3 +84,19 @@ Friend Module Ayudante
     End Function
 
 End Module
+
+''' <summary>Each test starts as the program does, on the seed data, and closes its windows at the end.</summary>
+Public MustInherit Class PruebaDeVentana
+    Implements IDisposable
+
+    Protected Sub New()
+        DatosNuevos()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+            ventana.Dispose()
+        Next
+    End Sub
+
+End Class

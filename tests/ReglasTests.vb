@@ -1,14 +1,6 @@
 ''' <summary>The rules the jobs rest on: field checks, permissions, capture, toolbar, assignment, approval and tokens.</summary>
 Public Class ReglasTests
-    Implements IDisposable
-
-    Public Sub New()
-        DatosNuevos()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CierraVentanas()
-    End Sub
+    Inherits PruebaDeVentana
 
     <Fact>
     Public Sub GuardarMarcaLosCamposVaciosYNoGuarda()

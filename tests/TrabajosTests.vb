@@ -1,14 +1,6 @@
 ''' <summary>One test for each job of the window, through the start and the toolbar.</summary>
 Public Class TrabajosTests
-    Implements IDisposable
-
-    Public Sub New()
-        DatosNuevos()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CierraVentanas()
-    End Sub
+    Inherits PruebaDeVentana
 
     <Fact>
     Public Sub AbreVacioConLaCapturaCerrada()
@@ -62,6 +54,7 @@ Public Class TrabajosTests
         Assert.Equal("2", documento.cambioconsignacion.navorigen)
         Assert.Equal("3", documento.cambioconsignacion.navdestino)
         Assert.Equal("Muelle de Contenedores", documento.cambioconsignacion.muelle)
+        Assert.InRange(CDate(documento.cambioconsignacion.fechaentrega), Now.AddMinutes(-2), Now)
     End Sub
 
     <Fact>
