@@ -367,7 +367,7 @@ Public Class cambioConsignacion
 
             ' Nuevo creates the document, while ValidadoParaFirmar or Revision updates it. Both
             ' then leave it in ValidadoParaFirmar. In any other state nothing is saved, but the
-            ' document is still reloaded.
+            ' document is still reloaded once it has an id.
             If gEstadoDocumentoActual = enumEstadoDeDocumento.Nuevo Then
                 'Creacion y autosignacion del Documento
 
@@ -406,7 +406,7 @@ Public Class cambioConsignacion
             End If
 
             'Recarga los valores del documento a la variable global
-            obtenerDocumento(gobjEJBDocumento.nid)
+            If gobjEJBDocumento.nid <> "" Then obtenerDocumento(gobjEJBDocumento.nid)
 
             'Refresca los botones en los que se puede acceder
             habilitaBotonesPorEstado(gEstadoDocumentoActual, pTipoRolDocumento, gTipoDocumento, gobjEJBDocumento)
@@ -782,7 +782,7 @@ Public Class cambioConsignacion
                 ' "I" is the operation passed for a new record. actualizacionDeDocumento passes
                 ' "U" for the same service.
                 strResultadoEJB = WS_WSEDIV2ControlEJB.cambioConsignacionDocumento(gobjEJBDocumento.cambioconsignacion, "I", PAR_ClsValidaUsuario, pwsCifrado)
-                blnRespuesta = True
+                blnRespuesta = CBool(strResultadoEJB)
 
             Else
                 gEstadoDocumentoActual = enumEstadoDeDocumento.Ninguno

@@ -202,9 +202,10 @@ Namespace WSEDIV2ControlEJB
             Return DocumentoValidado(nid, cifrado.PCifrado, "CifradoDocumentoPlaneacion")
         End Function
 
-        ''' <summary>"I" stores the consignment record and leaves the document ValidadoParaFirmar; "U" updates it in ValidadoParaFirmar or Revision.</summary>
+        ''' <summary>"I" stores the consignment record and leaves the document ValidadoParaFirmar; "U" updates it in ValidadoParaFirmar or Revision. A voyage the port does not know is refused.</summary>
         Public Function cambioConsignacionDocumento(ByVal registro As ClsCambioConsignacion, ByVal operacion As String, ByVal credenciales As ClsValidaUsuario, ByVal cifrado As ClsCifrado) As String
             Dim documento As ClsDocumento = DocumentoValidado(registro.niddocumento, cifrado.PCifrado)
+            If mDatos.Viajes.Find(Function(v) v.nidviaje = registro.vid) Is Nothing Then Return "False"
             If operacion = "I" Then
                 CambiaEstado(documento, VALIDADO_PARA_FIRMAR)
             ElseIf operacion <> "U" OrElse Not EnRevision(documento) Then

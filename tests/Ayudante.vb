@@ -71,6 +71,14 @@ Friend Module Ayudante
         Return forma
     End Function
 
+    ''' <summary>The service's data without the record of that list whose first field is clave, as when it leaves the service while a window is open.</summary>
+    Sub QuitaDelServicio(ByVal lista As String, ByVal clave As String)
+        Dim archivo As String = WSEDIV2ControlEJBService.ArchivoDeDatos
+        Dim datos As XDocument = XDocument.Load(If(IO.File.Exists(archivo), archivo, IO.Path.Combine(WSEDIV2ControlEJBService.Carpeta, "WSEDIV2ControlEJB.xml")))
+        datos.Root.Element(lista).Elements().Single(Function(e) e.Elements().First().Value = clave).Remove()
+        datos.Save(archivo)
+    End Sub
+
     ''' <summary>The document as the service holds it.</summary>
     Function Guardado(ByVal nid As Integer) As ClsDocumento
         Dim cifrado As New ClsCifrado With {.PCifrado = Encriptado(PAR_ControlMensajes.CifradoDocumentoPlaneacion, nid)}

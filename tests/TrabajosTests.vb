@@ -58,6 +58,28 @@ Public Class TrabajosTests
     End Sub
 
     <Fact>
+    Public Sub GuardarNoDaPorCreadoLoQueElServicioNoGuarda()
+        Dim forma As cambioConsignacion = Abre("20")
+        Pulsa(forma.BarraSuperior1.tlbarBtnNuevo)
+        EligeViaje(forma, 0)
+        forma.txtCliente.Text = "FRUTAS DEL GOLFO"
+        forma.txtNavieraDestino.Value = "3"
+        QuitaDelServicio("Viajes", "1001")
+        Pulsa(forma.BarraSuperior1.tlbarBtnGrabar)
+        Assert.Equal("Problemas al Crear el Documento, Verifique el Numero de Viaje", Mensajes(0))
+        Assert.DoesNotContain("Aprobar", Botones(forma))
+
+        ' Without the user the service gives no document id.
+        QuitaDelServicio("Usuarios", "20")
+        Pulsa(forma.BarraSuperior1.tlbarBtnNuevo)
+        EligeViaje(forma, 0)
+        forma.txtCliente.Text = "GRANOS DEL NORTE"
+        forma.txtNavieraDestino.Value = "3"
+        Pulsa(forma.BarraSuperior1.tlbarBtnGrabar)
+        Assert.Equal({"Problemas al Crear el Documento, Verifique el Numero de Viaje"}, Mensajes)
+    End Sub
+
+    <Fact>
     Public Sub GuardarActualizaElDocumento()
         DocumentoGuardado()
         Dim forma As cambioConsignacion = Abre("20", "1")
