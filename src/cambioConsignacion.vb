@@ -659,7 +659,7 @@ Public Class cambioConsignacion
             gobjEJBDocumento.cambioconsignacion.vid = Me.txtViaje.Text
             gobjEJBDocumento.cambioconsignacion.buque = Me.txtBuque.Text
             gobjEJBDocumento.cambioconsignacion.muelle = Me.txtMuelles.Text
-            gobjEJBDocumento.cambioconsignacion.fechaentrega = Format(Me.txtFechaEntrega.Value, "yyyy-MM-dd HH:mm:ss")
+            gobjEJBDocumento.cambioconsignacion.fechaentrega = Format(Convert.ToDateTime(Me.txtFechaEntrega.Text & " " & Me.txtHoraEntrada.Text), "yyyy-MM-dd HH:mm:ss")
 
             Dim AduanaMultipleDocumentoAux As WSEDIV2ControlEJB.AduanaMultipleDocumento
             Dim pwsCifrado As New WSEDIV2ControlEJB.ClsCifrado

@@ -84,9 +84,12 @@ Public Class TrabajosTests
         DocumentoGuardado()
         Dim forma As cambioConsignacion = Abre("20", "1")
         forma.txtCliente.Text = "GRANOS DEL NORTE"
+        Dim hora As Date = CDate(forma.txtHoraEntrada.Value).AddHours(-1)
+        forma.txtHoraEntrada.Value = hora
         Pulsa(forma.BarraSuperior1.tlbarBtnGrabar)
         Assert.Equal({"Documento actualizado, No olvide Firmar"}, Mensajes)
         Assert.Equal("GRANOS DEL NORTE", Guardado(1).cambioconsignacion.nomcte)
+        Assert.Equal(Format(hora, "HH:mm"), Format(CDate(Guardado(1).cambioconsignacion.fechaentrega), "HH:mm"))
     End Sub
 
     <Fact>
