@@ -906,7 +906,7 @@ Public Class cambioConsignacion
         If Not busquedaDeEmbarcacion Is Nothing Then
 
             Dim viaje(0) As WSEDIV2ControlEJB.Viajes
-            viaje = WS_WSEDIV2ControlEJB.OperacionObtieneViaje(Convert.ToInt32(busquedaDeEmbarcacion.nidviaje.ToString()))
+            viaje = WS_WSEDIV2ControlEJB.OperacionObtieneViaje(Convert.ToInt32(busquedaDeEmbarcacion.nidviaje))
 
             If Not viaje Is Nothing Then
                 If Not busquedaDeEmbarcacion.nidviaje Is Nothing Then
