@@ -436,23 +436,23 @@ Public Class cambioConsignacion
         Try
 
             Dim rptfrmImpresion As New MdlGeneralesEX.FormaDeImpresion
-            Dim rptCambioCheques As New rptCambioConsignacion
+            Dim rptConsignacion As New rptCambioConsignacion
 
             ' The document is reloaded before the report parameters are read from the controls.
             ' The report therefore shows the saved values, not unsaved edits.
             obtenerDocumento(gobjEJBDocumento.nid)
-            rptCambioCheques.SetParameterValue("cliente", Me.txtCliente.Text.ToUpper)
-            rptCambioCheques.SetParameterValue("nombreBuque", Me.txtBuque.Text.ToUpper)
-            rptCambioCheques.SetParameterValue("nombreMuelle", Me.txtMuelles.Text.ToUpper)
-            rptCambioCheques.SetParameterValue("navieraDestino", Me.txtNavieraDestino.Text.ToUpper)
-            rptCambioCheques.SetParameterValue("fechaEntrega", Me.txtFechaEntrega.Value)
-            rptCambioCheques.SetParameterValue("horaEntrega", Me.txtHoraEntrada.Value)
-            rptCambioCheques.SetParameterValue("navieraOrigen", Me.txtNavieraOrigen.Text.ToUpper)
-            rptCambioCheques.SetParameterValue("fechaCreacion", Me.dtpFechaDeCreacion.Value)
+            rptConsignacion.SetParameterValue("cliente", Me.txtCliente.Text.ToUpper)
+            rptConsignacion.SetParameterValue("nombreBuque", Me.txtBuque.Text.ToUpper)
+            rptConsignacion.SetParameterValue("nombreMuelle", Me.txtMuelles.Text.ToUpper)
+            rptConsignacion.SetParameterValue("navieraDestino", Me.txtNavieraDestino.Text.ToUpper)
+            rptConsignacion.SetParameterValue("fechaEntrega", Me.txtFechaEntrega.Value)
+            rptConsignacion.SetParameterValue("horaEntrega", Me.txtHoraEntrada.Value)
+            rptConsignacion.SetParameterValue("navieraOrigen", Me.txtNavieraOrigen.Text.ToUpper)
+            rptConsignacion.SetParameterValue("fechaCreacion", Me.dtpFechaDeCreacion.Value)
             ' The signature block printed on the report comes from firmaReportes, the same text
             ' envioMail sends.
-            rptCambioCheques.SetParameterValue("expedienteFirma", firmaReportes())
-            rptfrmImpresion.CrystalReportViewer1.ReportSource = rptCambioCheques
+            rptConsignacion.SetParameterValue("expedienteFirma", firmaReportes())
+            rptfrmImpresion.CrystalReportViewer1.ReportSource = rptConsignacion
             rptfrmImpresion.Show()
 
         Catch ex As Exception
@@ -880,7 +880,7 @@ Public Class cambioConsignacion
     ''' objParent is late-bound, so the parent must expose a public ejecutarConsulta or the call
     ''' fails when this form closes.
     ''' </summary>
-    Private Sub documentoAduanaMultTraspaleo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub cambioConsignacion_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
         If Not objParent Is Nothing Then
             objParent.ejecutarConsulta()
@@ -888,7 +888,7 @@ Public Class cambioConsignacion
 
     End Sub
 
-    Private Sub documentoAduanaMultTraspaleo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub cambioConsignacion_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' On Load the type is forced to enumesCambioConsignacion, replacing any value Init stored
         ' in gTipoDocumento before the form was shown.
         gTipoDocumento = enumTipoDocumento.enumesCambioConsignacion
