@@ -121,7 +121,6 @@ Public Class cambioConsignacion
     Private Sub mostrarDatos(Optional ByVal blnInicializaBloqueEncabezado As Boolean = True)
 
         Dim intTotalDeRenglones As Integer = 0
-        Dim intRenglonActual As Integer = 0
 
         Try
 
@@ -430,9 +429,6 @@ Public Class cambioConsignacion
 
     Sub imprimirDocumento() Implements MdlGeneralesEX.MFB.imprimirDocumento
 
-        Dim blnException As Boolean = False
-        Dim btarArchivoFirmado() As Byte = Nothing
-
         Try
 
             Dim rptfrmImpresion As New MdlGeneralesEX.FormaDeImpresion
@@ -639,9 +635,6 @@ Public Class cambioConsignacion
     End Function
 
     Private Function actualizacionDeDocumento() As Boolean Implements MdlGeneralesEX.MFB.actualizacionDeDocumento
-        Dim blnRetorno As Boolean = False
-        Dim strResultado As String
-        Dim strMensajesError As String = ""
         Dim strResultadoEJB As String = ""
 
         Try
@@ -661,9 +654,7 @@ Public Class cambioConsignacion
             gobjEJBDocumento.cambioconsignacion.muelle = Me.txtMuelles.Text
             gobjEJBDocumento.cambioconsignacion.fechaentrega = Format(Convert.ToDateTime(Me.txtFechaEntrega.Text & " " & Me.txtHoraEntrada.Text), "yyyy-MM-dd HH:mm:ss")
 
-            Dim AduanaMultipleDocumentoAux As WSEDIV2ControlEJB.AduanaMultipleDocumento
             Dim pwsCifrado As New WSEDIV2ControlEJB.ClsCifrado
-            Dim pstCifradoDocumentoMultiple As String = ""
             Dim wsCredenciales As New WSEDIV2ControlEJB.ClsValidaUsuario
 
 
@@ -676,8 +667,7 @@ Public Class cambioConsignacion
 
                     Try
 
-                        pstCifradoDocumentoMultiple = gobjEJBDocumento.nid
-                        pwsCifrado.PCifrado = Encriptado(PAR_ControlMensajes.CifradoDocumento, pstCifradoDocumentoMultiple)
+                        pwsCifrado.PCifrado = Encriptado(PAR_ControlMensajes.CifradoDocumento, gobjEJBDocumento.nid)
 
                         'aqui mandamos llamar a nuestro Web Service para guardar la actualizacion
                         strResultadoEJB = WS_WSEDIV2ControlEJB.cambioConsignacionDocumento(gobjEJBDocumento.cambioconsignacion, "U", wsCredenciales, pwsCifrado)
@@ -731,11 +721,6 @@ Public Class cambioConsignacion
     Private Function CrearDocumento() As Boolean
 
         Dim blnRespuesta As Boolean = False
-        Dim strResultado As String
-        Dim strMesajesError As String = ""
-        Dim indice As Integer = 0
-        Dim indice2 As Integer = 0
-        Dim fechaentrada As String
         Try
 
             'Se actualiza la información existente del esta actualizacion
@@ -745,7 +730,7 @@ Public Class cambioConsignacion
             gobjEJBDocumento.fechacreacion = Format(Me.dtpFechaDeCreacion.Value, "yyyy-MM-dd HH:mm:ss")
             ' Both calls run before the nid test below. When no id is present afterwards, no
             ' consignment record is sent and the state becomes Ninguno.
-            obtenerCodigoDeDocumento("9")
+            obtenerCodigoDeDocumento(enumTipoDocumento.enumesCambioConsignacion)
             Call Autoasignar(PAR_ValidaUsuario.nidempresa, PAR_ValidaUsuario.nidusuario)
 
             If Not gobjEJBDocumento.nid = "" Then
@@ -762,21 +747,17 @@ Public Class cambioConsignacion
                 ' Date and time are joined as text and parsed with the current culture. For
                 ' example, "18/08/2009" & " " & "14:30" is stored as "2009-08-18 14:30:00". If the
                 ' text does not parse, the Catch returns False.
-                fechaentrada = Me.txtFechaEntrega.Text & " " & Me.txtHoraEntrada.Text
-                gobjEJBDocumento.cambioconsignacion.fechaentrega = Format(Convert.ToDateTime(fechaentrada), "yyyy-MM-dd HH:mm:ss")
+                gobjEJBDocumento.cambioconsignacion.fechaentrega = Format(Convert.ToDateTime(Me.txtFechaEntrega.Text & " " & Me.txtHoraEntrada.Text), "yyyy-MM-dd HH:mm:ss")
 
                 Me.txtEstado.Text = gobjEJBDocumento.estado_documento
                 Me.txtCodigo.Text = gobjEJBDocumento.codigo_de_documento
 
                 Dim pwsCifrado As New WSEDIV2ControlEJB.ClsCifrado
-                Dim wsCredenciales As WSEDIV2ControlEJB.ClsValidaUsuario
-                Dim pstCifradoDocumentoMultiple As String = ""
+                Dim wsCredenciales As New WSEDIV2ControlEJB.ClsValidaUsuario
                 Dim strResultadoEJB As String = ""
-                wsCredenciales = New WSEDIV2ControlEJB.ClsValidaUsuario
                 wsCredenciales.nidusuario = PAR_ValidaUsuario.nidusuario
                 wsCredenciales.nidempresa = PAR_ValidaUsuario.nidempresa
-                pstCifradoDocumentoMultiple = gobjEJBDocumento.nid.ToString
-                pwsCifrado.PCifrado = Encriptado(PAR_ControlMensajes.CifradoDocumento, pstCifradoDocumentoMultiple)
+                pwsCifrado.PCifrado = Encriptado(PAR_ControlMensajes.CifradoDocumento, gobjEJBDocumento.nid)
                 PAR_ClsValidaUsuario.nidempresa = PAR_ValidaUsuario.nidempresa
                 PAR_ClsValidaUsuario.nidusuario = PAR_ValidaUsuario.nidusuario
                 ' "I" is the operation passed for a new record. actualizacionDeDocumento passes
@@ -825,7 +806,6 @@ Public Class cambioConsignacion
     Public Sub obtenerDocumento(ByVal nid As Integer)
 
 
-        Dim docaduanemulti As New WSEDIV2ControlEJB.ClsValidaUsuario
         Dim pwsCifrado As New WSEDIV2ControlEJB.ClsCifrado
         Try
 
@@ -833,14 +813,10 @@ Public Class cambioConsignacion
             'Enlazamos
             EnlazarControles()
 
-            Dim strResultadoEJB As String
-            Dim strMensajesError As String
-
 
             ' The lookup encrypts the id with CifradoDocumentoPlaneacion, while update, approval
             ' and mail use CifradoDocumento. Keep each key paired with its own service call.
             pwsCifrado.PCifrado = Encriptado(PAR_ControlMensajes.CifradoDocumentoPlaneacion, nid)
-            Dim DocumentoAduanaMultipleDocumentoConsultaWS As WSEDIV2ControlEJB.AduanaMultipleDocumento = New WSEDIV2ControlEJB.AduanaMultipleDocumento
             PAR_ClsValidaUsuario.nidempresa = PAR_ValidaUsuario.nidempresa
             PAR_ClsValidaUsuario.nidusuario = PAR_ValidaUsuario.nidusuario
             ' The whole global document is replaced by the server copy. Any values held only in
@@ -905,8 +881,7 @@ Public Class cambioConsignacion
 
         If Not busquedaDeEmbarcacion Is Nothing Then
 
-            Dim viaje(0) As WSEDIV2ControlEJB.Viajes
-            viaje = WS_WSEDIV2ControlEJB.OperacionObtieneViaje(Convert.ToInt32(busquedaDeEmbarcacion.nidviaje))
+            Dim viaje() As WSEDIV2ControlEJB.Viajes = WS_WSEDIV2ControlEJB.OperacionObtieneViaje(Convert.ToInt32(busquedaDeEmbarcacion.nidviaje))
 
             If Not viaje Is Nothing Then
                 If Not busquedaDeEmbarcacion.nidviaje Is Nothing Then
@@ -914,7 +889,7 @@ Public Class cambioConsignacion
                 End If
 
                 If Not busquedaDeEmbarcacion.nombreBuque Is Nothing Then
-                    Me.txtBuque.Text = CStr(busquedaDeEmbarcacion.nombreBuque)
+                    Me.txtBuque.Text = busquedaDeEmbarcacion.nombreBuque
                 End If
 
                 If Not viaje(0).muelle Is Nothing Then
@@ -966,11 +941,9 @@ Public Class cambioConsignacion
         'Si el documento se firma correctamente se envia el correo electrónico que notifica al operador del documento que este se firmo
         Try
             Dim respuesta As String
-            Dim strMensaje As String
-            strMensaje = firmaReportes()
             ' The text from firmaReportes is passed as the message. The id goes both plain and
             ' encrypted with the CifradoDocumento key.
-            respuesta = WS_WSEDIV2ControlEJB.EnviaMailCambioConsignacion(gobjEJBDocumento.nid, gobjEJBDocumento.nidempresa, 20, strMensaje, Encriptado(PAR_ControlMensajes.CifradoDocumento, gobjEJBDocumento.nid))
+            respuesta = WS_WSEDIV2ControlEJB.EnviaMailCambioConsignacion(gobjEJBDocumento.nid, gobjEJBDocumento.nidempresa, 20, firmaReportes(), Encriptado(PAR_ControlMensajes.CifradoDocumento, gobjEJBDocumento.nid))
         Catch er As Exception
         End Try
     End Sub
